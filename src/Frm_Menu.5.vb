@@ -4,12 +4,6 @@ Partial Public Class Frm_Menu
     Inherits System.Windows.Forms.Form
 
 
-    ''' <summary>
-    ''' This is the ANSI entry point, and it returns an MCI error code.
-    ''' </summary>
-    Private Declare Function mciSendString Lib "winmm.dll" Alias "mciSendStringA" (ByVal lpstrCommand As String, ByVal lpstrReturnString As String, ByVal uReturnLength As Integer, ByVal hwndCallback As Integer) As Integer
-
-
 #Region "COMPONENTI"
 
 #End Region

@@ -533,6 +533,10 @@ Partial Public Class Frm_Menu
         End If
     End Sub
 
+    Private Sub MENU_File_Esci_Click(sender As System.Object, e As System.EventArgs) Handles MENU_File_Esci.Click
+        Me.Close()
+    End Sub
+
     Private Sub MENU_File_Apri_Click(sender As System.Object, e As System.EventArgs) Handles MENU_File_Apri.Click
         Dim FileName As String
         OpenFileDialog1.RestoreDirectory = True
