@@ -111,7 +111,7 @@ Partial Public Class Frm_Menu
                 ' Reached both when the file plays to its end and after the Stop button.
                 Case "stopped"
                     BT_Messaggi_Play.Text = FRM_MENU_BT_MESSAGGI_PLAY
-                    mciSendString("close FileAudio", vbNullString, 0, 0)
+                    mciSendString("close FileAudio", "", 0, 0)
                     Traccia_Stop()
             End Select
         End If
@@ -181,9 +181,9 @@ Fine:
         Dim Minuti As Integer = 0
         Dim Orario As Integer = 0
 
-        mciSendString("open " & Traccia_Audio & " alias FileAudio", Nothing, 0, 0)
+        mciSendString("open " & Traccia_Audio & " alias FileAudio", "", 0, 0)
         mciSendString("Status FileAudio length", Millisecondi, 128, 0)
-        mciSendString("close FileAudio", Nothing, 0, 0)
+        mciSendString("close FileAudio", "", 0, 0)
 
         Millisecondi = Millisecondi.Trim()
         Millisecondi = Millisecondi.Trim(vbNullChar)
@@ -262,7 +262,7 @@ Fine:
     Private Sub Traccia_Stop()
         Timer_Info.Enabled = False
         BT_Messaggi_Play.Text = FRM_MENU_BT_MESSAGGI_PLAY
-        mciSendString("close FileAudio", vbNullString, 0, 0)
+        mciSendString("close FileAudio", "", 0, 0)
         StatusBar_Info.Text = "00:00:00 / 00:00:00 (stopped)"
         Traccia_Selezionata = False
         Num_Tracce_Play = 0
@@ -287,12 +287,12 @@ Fine:
 
                 If System.IO.File.Exists(Traccia) Then
                     Traccia = """" & Traccia & """"
-                    mciSendString("open " & Traccia & " alias FileAudio", Nothing, 0, 0)
+                    mciSendString("open " & Traccia & " alias FileAudio", "", 0, 0)
                     mciSendString("setaudio FileAudio volume to " & SCROLL_Messaggi_Volume.Value, "", 0, 0)
                     ' After a pause the next tick sets the button back to Play, so resuming also
                     ' runs this branch. Play then continues the still-open alias from the paused
                     ' position.
-                    mciSendString("play FileAudio", Nothing, 0, 0)
+                    mciSendString("play FileAudio", "", 0, 0)
                     Traccia_Selezionata = True
                     BT_Messaggi_Stop.Enabled = True
                 Else
@@ -305,7 +305,7 @@ Fine:
                 End If
 
             Case FRM_MENU_BT_MESSAGGI_PAUSA
-                mciSendString("pause FileAudio", Nothing, 0, 0)
+                mciSendString("pause FileAudio", "", 0, 0)
         End Select
     End Sub
 
@@ -314,7 +314,7 @@ Fine:
 
         ' This only stops the device. The next Timer_Info tick sees "stopped", closes the alias
         ' and resets the controls.
-        mciSendString("stop FileAudio", vbNullString, 0, 0)
+        mciSendString("stop FileAudio", "", 0, 0)
     End Sub
 
     Private Sub Scroll_Volume_Scroll_1(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles Scroll_Volume.Scroll

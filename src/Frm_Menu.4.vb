@@ -46,10 +46,10 @@ Partial Public Class Frm_Menu
                     BT_LANRODEX_STOP.Enabled = False
                     BT_LANRODEX_ELIMINA.Enabled = False
                     BT_LANRODEX_PLAY_DA_A.Enabled = False
-                    mciSendString("play FileAudio", Nothing, 0, 0)
+                    mciSendString("play FileAudio", "", 0, 0)
                 End If
             Case Lingua_Sistema.FRM_MENU_BT_RIPRODUZIONEISD_PAUSA
-                mciSendString("pause FileAudio", Nothing, 0, 0)
+                mciSendString("pause FileAudio", "", 0, 0)
                 BT_RiproduzioneLANRODEX_Riproduci.Text = Lingua_Sistema.FRM_MENU_BT_RIPRODUZIONEISD_RIPRODUCI
         End Select
     End Sub
@@ -100,10 +100,10 @@ Partial Public Class Frm_Menu
                         BT_RiproduzioneLANRODEX_Controllo.Enabled = False
                     End If
                     Azzera_Form()
-                    mciSendString("play FileAudio", Nothing, 0, 0)
+                    mciSendString("play FileAudio", "", 0, 0)
                 End If
             Case Lingua_Sistema.FRM_MENU_BT_RIPRODUZIONEISD_PAUSA
-                mciSendString("pause FileAudio", Nothing, 0, 0)
+                mciSendString("pause FileAudio", "", 0, 0)
                 BT_RiproduzioneLANRODEX_Riproduci.Text = Lingua_Sistema.FRM_MENU_BT_RIPRODUZIONEISD_RIPRODUCI
         End Select
     End Sub
@@ -135,7 +135,7 @@ Partial Public Class Frm_Menu
             ' The alias is closed once playback stops, so the next "open ... alias FileAudio" can
             ' reuse the name.
             If Record_Status = "stopped" Then
-                mciSendString("close FileAudio", Nothing, 0, 0)
+                mciSendString("close FileAudio", "", 0, 0)
             End If
         Else
             ' With no track open, the tick acts as if playback just ended. Since Traccia_Num_Play
@@ -204,13 +204,13 @@ Partial Public Class Frm_Menu
                                 ' character is cut off. With a Maximum of 1000, 80% gives an MCI
                                 ' volume of 800.
                                 Volume_Traccia = Me.Scroll_Volume.Maximum / 100 * CDbl(Mid(LIST_RiproduzioneLANRODEX.Items.Item(I).SubItems(7).Text, 1, LIST_RiproduzioneLANRODEX.Items.Item(I).SubItems(7).Text.Length - 1))
-                                mciSendString("open " & Traccia & " alias FileAudio", Nothing, 0, 0)
+                                mciSendString("open " & Traccia & " alias FileAudio", "", 0, 0)
                                 mciSendString("setaudio FileAudio volume to " & Volume_Traccia, "", 0, 0)
                                 ' The scroll bar runs inverted, with Value = Maximum - volume. A
                                 ' volume of 800 out of 1000 puts it at 200.
                                 Me.Scroll_Volume.Value = CInt(Me.Scroll_Volume.Maximum - CDbl(Volume_Traccia))
                                 Me.LBL_Volume.Text = LIST_RiproduzioneLANRODEX.Items.Item(I).SubItems(7).Text
-                                mciSendString("play FileAudio", Nothing, 0, 0)
+                                mciSendString("play FileAudio", "", 0, 0)
                                 ' From now on, each tick queries the open track instead of picking
                                 ' a new one.
                                 Variabili.Traccia_Selezionata = True
@@ -294,7 +294,7 @@ Partial Public Class Frm_Menu
         If Variabili.Traccia_Selezionata Then
             Info_Traccia(Data, Data_Ultimo, Record_Status, Desc_File)
             If Record_Status = "stopped" Then
-                mciSendString("close FileAudio", Nothing, 0, 0)
+                mciSendString("close FileAudio", "", 0, 0)
             End If
         Else
             Record_Status = "stopped"
@@ -356,11 +356,11 @@ Partial Public Class Frm_Menu
                                     Traccia = Chr(34) & LIST_RiproduzioneLANRODEX.Items.Item(I).SubItems(2).Text & Chr(34)
                                     Info_Traccia(Traccia, Data_Ultimo)
                                     Volume_Traccia = Me.Scroll_Volume.Maximum / 100 * CDbl(Mid(LIST_RiproduzioneLANRODEX.Items.Item(I).SubItems(7).Text, 1, LIST_RiproduzioneLANRODEX.Items.Item(I).SubItems(7).Text.Length - 1))
-                                    mciSendString("open " & Traccia & " alias FileAudio", Nothing, 0, 0)
+                                    mciSendString("open " & Traccia & " alias FileAudio", "", 0, 0)
                                     mciSendString("setaudio FileAudio volume to " & Volume_Traccia, "", 0, 0)
                                     Me.Scroll_Volume.Value = CInt(Me.Scroll_Volume.Maximum - CDbl(Volume_Traccia))
                                     Me.LBL_Volume.Text = LIST_RiproduzioneLANRODEX.Items.Item(I).SubItems(7).Text
-                                    mciSendString("play FileAudio", Nothing, 0, 0)
+                                    mciSendString("play FileAudio", "", 0, 0)
                                     Variabili.Traccia_Selezionata = True
                                     Variabili.Test_Play = True
                                     Timer_Info.Enabled = True
