@@ -255,7 +255,6 @@ Fine:
             Me.LBL_Messaggi_DurataTraccia.Text = FRM_MENU_LBL_MESSAGGI_DURATATRACCIA & " " & Tempo
             BT_Messaggi_Play.Enabled = True
             BT_Messaggi_Aggiungi.Enabled = True
-            Traccia_Selezionata = True
         End If
     End Sub
 
