@@ -64,6 +64,25 @@ Public MustInherit Class Prova_Finestra
     End Sub
 
     Protected Shared ReadOnly Sì As Action(Of Form) = Sub(Finestra) Finestra.DialogResult = DialogResult.Yes
+    Protected Shared ReadOnly OK As Action(Of Form) = Sub(Finestra) Finestra.DialogResult = DialogResult.OK
+
+    ''' <summary>Scrive un file WAV muto (8 kHz, 8 bit, mono) della durata data.</summary>
+    Protected Shared Function Crea_WAV(ByVal Nome As String, ByVal Secondi As Integer) As String
+        Dim Percorso As String = Path.Combine(Path.GetTempPath(), "FenriLia_" & Nome & ".wav")
+        Dim Dati As Integer = 8000 * Secondi
+        Using W As New BinaryWriter(File.Create(Percorso))
+            W.Write("RIFF".ToCharArray())
+            W.Write(36 + Dati)
+            W.Write("WAVEfmt ".ToCharArray())
+            For Each Valore As Integer In {16, &H10001, 8000, 8000, &H80001}
+                W.Write(Valore)
+            Next
+            W.Write("data".ToCharArray())
+            W.Write(Dati)
+            W.Write(New Byte(Dati - 1) {})
+        End Using
+        Return Percorso
+    End Function
 
     ''' <summary>Scrive Percorso nel campo del nome del file e preme Apri/Salva.</summary>
     Protected Shared Function Scegli(ByVal Dialogo As FileDialog, ByVal Percorso As String) As Action(Of Form)
