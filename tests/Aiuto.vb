@@ -93,7 +93,7 @@ Public MustInherit Class Prova_Finestra
                End Sub
     End Function
 
-    Public Sub Dispose() Implements IDisposable.Dispose
+    Public Overridable Sub Dispose() Implements IDisposable.Dispose
         For Each Finestra As Form In Application.OpenForms.Cast(Of Form).ToArray()
             Finestra.Close()
         Next
