@@ -132,7 +132,6 @@ int mciSendStringA(const char *command, char *reply, int replyLength, int callba
     long volume = 0;
     int n = 0;
     (void)callback;
-    if (reply && replyLength > 0) reply[0] = 0;
     if (sscanf(command, " %31s%n", verb, &n) != 1) return ERR_UNRECOGNIZED_COMMAND;
     if (!strcasecmp(verb, "open")) return open_device(command + n);
     int parts = sscanf(command + n, " %127s %31s %15s %ld", alias, item, word, &volume);

@@ -8,6 +8,7 @@ Public Module Avvio
 
     <STAThread>
     Sub Main(ByVal Argomenti As String())
+        ' Un dominio proprio fa di FenriLia.exe l'assembly d'ingresso, da cui My.Application.Info legge.
         Dim Dominio As AppDomain = AppDomain.CreateDomain("FenriLia")
         Dominio.DoCallBack(AddressOf Avvia_Pompa)
         Dominio.ExecuteAssembly(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "FenriLia.exe"), Argomenti)
