@@ -66,6 +66,15 @@ Public MustInherit Class Prova_Finestra
     Protected Shared ReadOnly Sì As Action(Of Form) = Sub(Finestra) Finestra.DialogResult = DialogResult.Yes
     Protected Shared ReadOnly OK As Action(Of Form) = Sub(Finestra) Finestra.DialogResult = DialogResult.OK
 
+    ''' <summary>Scrive in Tracce.ini una traccia spuntata, con locazioni automatiche.</summary>
+    Protected Shared Sub Scrivi_Traccia(ByVal Numero As Integer, ByVal Descrizione As String, ByVal Percorso As String, ByVal Durata As String, ByVal Volume As Integer)
+        For Each Chiave In {"Descrizione", "Percorso", "Durata", "Selezionato", "Automatico", "Da", "A", "Volume"}.Zip(
+            {Descrizione, Percorso, Durata, "True", "True", "", "", CStr(Volume)}, Function(C, V) {C, V})
+            Scrivi_INI(Percorso_Tracce_INI(), "Track_" & Numero, Chiave(0), Chiave(1))
+        Next
+        Scrivi_INI(Percorso_Tracce_INI(), "Tracce", "Numero", CStr(Numero))
+    End Sub
+
     ''' <summary>Scrive un file WAV muto (8 kHz, 8 bit, mono) della durata data.</summary>
     Protected Shared Function Crea_WAV(ByVal Nome As String, ByVal Secondi As Integer) As String
         Dim Percorso As String = Path.Combine(Path.GetTempPath(), "FenriLia_" & Nome & ".wav")

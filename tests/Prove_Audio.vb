@@ -10,14 +10,6 @@ Public Class Prove_Audio
         Return Menu
     End Function
 
-    Private Shared Sub Scrivi_Traccia(ByVal Numero As Integer, ByVal Descrizione As String, ByVal Percorso As String, ByVal Durata As String, ByVal Volume As Integer)
-        For Each Chiave In {"Descrizione", "Percorso", "Durata", "Selezionato", "Automatico", "Da", "A", "Volume"}.Zip(
-            {Descrizione, Percorso, Durata, "True", "True", "", "", CStr(Volume)}, Function(C, V) {C, V})
-            Scrivi_INI(Percorso_Tracce_INI(), "Track_" & Numero, Chiave(0), Chiave(1))
-        Next
-        Scrivi_INI(Percorso_Tracce_INI(), "Tracce", "Numero", CStr(Numero))
-    End Sub
-
     <Fact>
     Public Sub Sfoglia_MostraPercorsoEDurataEAbilitaPlayEAggiungi()
         Dim Wav As String = Crea_WAV("Tre", 3)

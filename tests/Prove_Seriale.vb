@@ -60,13 +60,8 @@ Public Class Prove_Seriale
 
     <Fact>
     Public Sub Registrazione_RegistraLeTracceSpuntateUnaDopoLAltra()
-        For Each Traccia In {({"1", "Uno"}), ({"2", "Due"})}
-            For Each Chiave In {"Descrizione=" & Traccia(1), "Percorso=" & Crea_WAV(Traccia(1), CInt(Traccia(0))),
-                                "Durata=00:00:0" & Traccia(0), "Selezionato=True", "Automatico=True", "Volume=50"}
-                Scrivi_INI(Percorso_Tracce_INI(), "Track_" & Traccia(0), Split(Chiave, "=")(0), Split(Chiave, "=")(1))
-            Next
-        Next
-        Scrivi_INI(Percorso_Tracce_INI(), "Tracce", "Numero", "2")
+        Scrivi_Traccia(1, "Uno", Crea_WAV("Uno", 1), "00:00:01", 50)
+        Scrivi_Traccia(2, "Due", Crea_WAV("Due", 2), "00:00:02", 50)
         Dim Menu = Connetti()
         Menu.BT_LANRODEX_REC.PerformClick()
         Attendi(Function() Menu.StatusBar_Traccia.Text.StartsWith("Traccia 1/2") And Menu.StatusBar_LANRODEX.Text = "Registrazione in corso")
