@@ -1,13 +1,16 @@
 /*
  * Stand-in for the modem lines of a real serial cable, for FenriLia under Mono on Linux.
  * Preloaded (LD_PRELOAD) into the program and the board stand-in: socat's pseudo-terminals have
- * no DTR/RTS lines, so Mono's SerialPort.Open fails with "Inappropriate ioctl for device". This
- * wrapper lets TIOCMGET, TIOCMSET, TIOCMBIS and TIOCMBIC succeed (no lines set) where the device
- * answers ENOTTY, and hands every other ioctl to the C library unchanged.
+ * no DTR/RTS lines and no UART settings, so Mono's SerialPort.Open fails with "Inappropriate ioctl
+ * for device". This wrapper lets TIOCMGET, TIOCMSET, TIOCMBIS and TIOCMBIC succeed (no lines set)
+ * where the device answers ENOTTY, and TIOCGSERIAL and TIOCSSERIAL too, which Mono uses for a speed
+ * with no POSIX constant such as 14400: TIOCGSERIAL gives a UART's baud_base of 115200, and
+ * TIOCSSERIAL keeps nothing. Every other ioctl goes to the C library unchanged.
  */
 #define _GNU_SOURCE
 #include <dlfcn.h>
 #include <errno.h>
+#include <linux/serial.h>
 #include <stdarg.h>
 #include <sys/ioctl.h>
 
@@ -22,6 +25,10 @@ int ioctl(int fd, unsigned long request, ...) {
     if (result == -1 && errno == ENOTTY &&
         (request == TIOCMGET || request == TIOCMSET || request == TIOCMBIS || request == TIOCMBIC)) {
         if (request == TIOCMGET) *(int *)arg = 0;
+        return 0;
+    }
+    if (result == -1 && errno == ENOTTY && (request == TIOCGSERIAL || request == TIOCSSERIAL)) {
+        if (request == TIOCGSERIAL) *(struct serial_struct *)arg = (struct serial_struct){.baud_base = 115200};
         return 0;
     }
     return result;
