@@ -181,6 +181,10 @@ Fine:
         Dim Minuti As Integer = 0
         Dim Orario As Integer = 0
 
+        ' If the file cannot be opened the reply is empty and the integer division fails. The jump
+        ' then leaves Tempo_Traccia unchanged.
+        On Error GoTo Fine
+
         mciSendString("open " & Traccia_Audio & " alias FileAudio", "", 0, 0)
         mciSendString("Status FileAudio length", Millisecondi, 128, 0)
         mciSendString("close FileAudio", "", 0, 0)
@@ -195,6 +199,7 @@ Fine:
 
         ' Compone Ora Traccia
         Tempo_Traccia = Orario & ":" & Minuti & ":" & Secondi
+Fine:
     End Sub
 
 #End Region
@@ -388,14 +393,20 @@ Fine:
                 ' Saved as a percent of the bar range: value 500 with Maximum 1000 saves 50.
                 Volume = SCROLL_Messaggi_Volume.Value / (SCROLL_Messaggi_Volume.Maximum / 100)
 
+                ' Info_Traccia opens and closes alias FileAudio itself, so a preview playing on that
+                ' alias is stopped first.
+                If BT_Messaggi_Stop.Enabled = True Then
+                    Traccia_Stop()
+                End If
+
                 ' Controllo Correttezza Durata
                 Info_Traccia("""" & Percorso & """", Durata)
 
                 ' Ricevi Numero Tracce Presenti
                 Num_Tracce = FileINI.Read(PERCORSO_TRACCE, "Tracce", "Numero", "0")
-                ' Numero is the highest section index Carica_Lista_Tracce scans. It rises on every
-                ' save, including when an existing Track_ section is rewritten.
-                Num_Tracce = Num_Tracce + 1
+                ' Numero is the highest section index Carica_Lista_Tracce scans, so it rises to the
+                ' number of the track saved when that is higher.
+                If CInt(Numero_Traccia) > CInt(Num_Tracce) Then Num_Tracce = Numero_Traccia
 
                 ' Salva Dati Traccia
                 BT_Messaggi_Sfoglia.Enabled = True
@@ -577,6 +588,7 @@ Fine:
         TXT_Messaggi_Percorso.Enabled = True
         CMB_Messaggi_Numero.Enabled = True
         Timer_Play.Enabled = False
+        Timer_Rec.Enabled = False
         BT_RiproduzioneLANRODEX_Stop.Enabled = False
         BT_RiproduzioneLANRODEX_Elimina.Enabled = True
         BT_RiproduzioneLANRODEX_Controllo.Enabled = True

@@ -59,13 +59,26 @@ Public Class Prove_Audio
         Assert.Equal("Errore...", Titoli.Last())
         Assert.False(File.Exists(Percorso_Tracce_INI()))
 
+        ' Il numero 3 in una lista vuota, aggiunto mentre l'anteprima suona.
         Menu.TXT_Messaggi_Da.Text = "16"
+        Menu.CMB_Messaggi_Numero.Text = "3"
+        Menu.BT_Messaggi_Play.PerformClick()
+        Attendi(Function() Menu.StatusBar_Info.Text.EndsWith("(playing)"))
         Rispondi(Sì)
         Menu.BT_Messaggi_Aggiungi.PerformClick()
-        Assert.Equal({"[Tracce]", "Numero=1", "[Track_1]", "Descrizione=Saluto", "Percorso=" & Wav, "Durata=00:00:02",
+        Assert.Equal({"[Tracce]", "Numero=3", "[Track_3]", "Descrizione=Saluto", "Percorso=" & Wav, "Durata=00:00:02",
                       "Selezionato=False", "Automatico=False", "Da=16", "A=40", "Volume=50"}, File.ReadAllLines(Percorso_Tracce_INI()))
         Assert.Equal("Saluto", Menu.LIST_RiproduzioneLANRODEX.Items(0).SubItems(1).Text)
-        Assert.Equal("", Menu.TXT_Messaggi_Percorso.Text)
+        Assert.Equal({"", "00:00:00 / 00:00:00 (stopped)"}, {Menu.TXT_Messaggi_Percorso.Text, Menu.StatusBar_Info.Text})
+
+        ' Un file spostato dopo averlo scelto tiene la durata mostrata.
+        Dim Spostato As String = Crea_WAV("Spostato", 2)
+        Sfoglia(Menu, Spostato).TXT_Messaggi_Descrizione.Text = "Spostato"
+        File.Delete(Spostato)
+        Menu.CMB_Messaggi_Numero.Text = "1"
+        Rispondi(Sì)
+        Menu.BT_Messaggi_Aggiungi.PerformClick()
+        Assert.Equal("00:00:02", Leggi_INI(Percorso_Tracce_INI(), "Track_1", "Durata", ""))
 
         Sfoglia(Menu, Wav).TXT_Messaggi_Descrizione.Text = "Altro"
         Menu.BT_Messaggi_Azzera.PerformClick()
