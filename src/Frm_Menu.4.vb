@@ -221,7 +221,7 @@ Partial Public Class Frm_Menu
                         End If
                     End If
                 Next
-                If I > Variabili.Traccia_Num_Play Then
+                If I >= Variabili.Traccia_Num_Play Then
                     Variabili.Test_Play = False
                     Variabili.LANRODEX_REC = False
                     Variabili.LANRODEX_Funzione = ""

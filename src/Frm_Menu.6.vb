@@ -27,7 +27,7 @@ Partial Public Class Frm_Menu
                     Case "OK PU RDY 1" ' Fine Caricamento e ora libera
                         If Not LANRODEX_REC Then
                             StatusBar_LANRODEX.Text = LANRODEX_STATO_NOTHING
-                            If Not Test_Play And LANRODEX_REC Then
+                            If Not Test_Play And Not Timer_Play.Enabled Then
                                 BT_RiproduzioneLANRODEX_Elimina.Enabled = True
                                 BT_RiproduzioneLANRODEX_Controllo.Enabled = True
                                 BT_RiproduzioneLANRODEX_Stop.Enabled = False
@@ -98,9 +98,9 @@ Partial Public Class Frm_Menu
 
             Case "I" ' Reset Scheda > INFO !!
                 If rx_seriale.Length > 8 Then
-                    ' The reply counts only when characters 5 to 7 are "000". The model code is
+                    ' The reply counts only when characters 6 to 8 are "000". The model code is
                     ' then the first five characters.
-                    If Mid$(rx_seriale, 5, 3) = "000" Then 'XXXX000YYYY
+                    If Mid$(rx_seriale, 6, 3) = "000" Then 'XXXXX000YYYY
                         Buffer_Loc = Mid$(rx_seriale, 1, 5)
                         Select Case Buffer_Loc
                             '*************************************
@@ -443,7 +443,6 @@ Partial Public Class Frm_Menu
     Private Sub BT_LANRODEX_REC_Click(sender As System.Object, e As System.EventArgs) Handles BT_LANRODEX_REC.Click
         Dim LOC_REC As Integer = 0
         LOC_REC = Calcola_Loc_Totali()
-        LOC_REC = LANRODEX_Num_LOC
         If LOC_REC > LANRODEX_Num_LOC Then
             LOC_REC = 0
             MsgBox(LANRODEX_STATO_REC_DESC1, MsgBoxStyle.Information, "Errore...")
