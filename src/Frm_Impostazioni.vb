@@ -56,9 +56,8 @@ Public Class Frm_Impostazioni
         CMB_Lingua.Text = Lingua
     End Sub
     Private Sub BT_Salva_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_Salva.Click
-        ' A failed write skips to the next key, so earlier keys stay written and no error is
-        ' shown.
-        On Error Resume Next
+        ' A failed write stops at that key, so earlier keys stay written, and the error is shown.
+        On Error GoTo Errore
         ' The globals change before any write, so the running session uses the new values even if
         ' saving fails.
         COM_PORTA = CMB_COM.Text
@@ -72,6 +71,9 @@ Public Class Frm_Impostazioni
         Call Scrivi_INI(PERCORSO_INI, "COM", "Data bit", COM_DATABIT)
         Call Scrivi_INI(PERCORSO_INI, "COM", "Stop bit", COM_STOPBIT)
         Call Scrivi_INI(PERCORSO_CONFIG_LINGUA, "Lingua", "Sistema", Lingua)
+        Exit Sub
+Errore:
+        MsgBox(Err.Description, MsgBoxStyle.Critical, "Errore...")
     End Sub
     Private Sub Aggiorna_Lingua()
         TabPage1.Text = STRUMENTI_TAB1_TESTO

@@ -223,10 +223,11 @@ Partial Public Class Frm_Menu
         ' Read errors jump to L0 and the received line is dropped.
         On Error GoTo L0
         Dato = SerialPort1.ReadLine()
-        ' The line is marshalled to the UI thread through the text box's Invoke.
+        ' The line is posted to the UI thread through the text box's BeginInvoke, so this thread never
+        ' waits for the UI thread, which may be closing the port.
         If Me.InvokeRequired Then
             With TXT_LOG
-                .Invoke(New CambiaTesto(AddressOf Controlla_Dato_Seriale), New Object() {Dato})
+                .BeginInvoke(New CambiaTesto(AddressOf Controlla_Dato_Seriale), New Object() {Dato})
             End With
         End If
 L0:

@@ -411,9 +411,9 @@ Partial Public Class Frm_Menu
         Invio_Seriale("I", "I")
     End Sub
     Private Sub Invio_Seriale(ByVal dato As String, ByVal Funzione As String)
-        On Error Resume Next
-        ' When the port is closed, nothing is sent and LANRODEX_Funzione stays unchanged. A command
-        ' with a function stops status polling so that "S" replies cannot mix with the awaited
+        On Error GoTo Fine
+        ' When the port is closed or the write fails, LANRODEX_Funzione and polling stay unchanged. A
+        ' command with a function stops status polling so that "S" replies cannot mix with the awaited
         ' reply. A send with an empty function (the poll itself) leaves LANRODEX_Funzione as it was and
         ' keeps polling on.
         If SerialPort1.IsOpen Then
@@ -425,6 +425,7 @@ Partial Public Class Frm_Menu
                 Timer_StatoLANRODEX.Enabled = True
             End If
         End If
+Fine:
     End Sub
     Private Sub Timer_StatoLANRODEX_Tick(sender As System.Object, e As System.EventArgs) Handles Timer_StatoLANRODEX.Tick
         ' The poll passes no function, so its replies are read under whatever command is still

@@ -34,6 +34,8 @@ Public Module Avvio
                 End If
             Catch Errore As InvalidOperationException
                 ' La porta si è chiusa o l'elenco delle finestre è cambiato mentre lo si leggeva.
+            Catch Errore As IO.IOException
+                ' Il cavo si è staccato: la porta resta aperta, ma non c'è nulla da leggere.
             End Try
             Thread.Sleep(20)
         Loop
