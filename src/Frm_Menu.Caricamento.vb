@@ -4,7 +4,6 @@ Imports System.IO.Ports 'Gestisce le porte seriali
 Imports System.IO  'Gestisce File, Cartelle , directory ecc..
 
 Partial Public Class Frm_Menu
-    Inherits System.Windows.Forms.Form
 
     Private Sub Frm_Menu_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 

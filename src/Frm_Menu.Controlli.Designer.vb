@@ -1,5 +1,4 @@
 Partial Class Frm_Menu
-    Inherits System.Windows.Forms.Form
 
     Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
     Friend WithEvents TXT_Messaggi_Percorso As System.Windows.Forms.TextBox

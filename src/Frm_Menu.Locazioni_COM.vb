@@ -1,7 +1,6 @@
 Imports System.Drawing.Color
 
 Partial Public Class Frm_Menu
-    Inherits System.Windows.Forms.Form
 
 
 #Region "COMPONENTI"

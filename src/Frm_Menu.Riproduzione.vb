@@ -1,7 +1,6 @@
 Imports System.IO
 
 Partial Public Class Frm_Menu
-    Inherits System.Windows.Forms.Form
 
     Private Sub Riproduci_Tracce_Lista()
         Dim Numero_Traccia As Integer = 0

@@ -1,7 +1,6 @@
 Imports System.IO.Ports
 Imports System.Threading
 Partial Public Class Frm_Menu
-    Inherits System.Windows.Forms.Form
 
 #Region "Ricezione Seriale"
     'Delegate sub

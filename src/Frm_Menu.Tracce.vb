@@ -7,7 +7,6 @@ Imports System.Runtime.InteropServices
 
 
 Partial Public Class Frm_Menu
-    Inherits System.Windows.Forms.Form
 
 #Region "Form FR_MENU : Gestione Tracce"
     ''' <summary>
