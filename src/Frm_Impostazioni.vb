@@ -11,8 +11,8 @@ Public Class Frm_Impostazioni
     End Sub
     Private Sub Inizializza()
         Dim X As Integer
-        Dim Strings() As String = Split(Lingue_Disponibili, ",")
-        Dim MaxItem As Integer = Strings.Length
+        Dim Lingue() As String = Split(Lingue_Disponibili, ",")
+        Dim MaxItem As Integer = Lingue.Length
         CMB_COM.Items.Clear()
         CMB_Dati.Items.Clear()
         CMB_Flusso.Items.Clear()
@@ -50,7 +50,7 @@ Public Class Frm_Impostazioni
         CMB_Stop.Text = COM_STOPBIT
         CMB_Lingua.Items.Clear()
         For X = 0 To MaxItem - 1
-            CMB_Lingua.Items.Add(Strings(X))
+            CMB_Lingua.Items.Add(Lingue(X))
         Next
         ' The list is sorted, so the saved language is matched by text, not by position.
         CMB_Lingua.Text = Lingua

@@ -116,43 +116,43 @@ Partial Public Class Frm_Menu
     ''' total. Once it stops, the next checked track whose file exists is opened.
     ''' </summary>
     Private Sub Timer_Play_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer_Play.Tick
-        Dim Data As Date
-        Dim Data_Ultimo As Date
+        Dim Tempo_Attuale As Date
+        Dim Durata_Traccia As Date
         Dim Data_Tempo As Date
         Dim TS As TimeSpan
-        Dim Record_Status As String = Space(128)
+        Dim Modalità As String = Space(128)
         Dim Num_Sec As Long
         Dim Num_Parte As Integer
         Dim Tempo_Traccia As String
         Dim Volume_Traccia As String
-        Dim Desc_File As String = Space(128)
+        Dim Volume As String = Space(128)
         Tempo_Traccia = ""
         Dim I, Num_Traccia As Integer
         I = 0
         If Variabili.Traccia_Selezionata Then
-            Info_Traccia(Data, Data_Ultimo, Record_Status, Desc_File)
+            Info_Traccia(Tempo_Attuale, Durata_Traccia, Modalità, Volume)
             ' The alias is closed once playback stops, so the next "open ... alias FileAudio" can
             ' reuse the name.
-            If Record_Status = "stopped" Then
+            If Modalità = "stopped" Then
                 mciSendString("close FileAudio", "", 0, 0)
             End If
         Else
             ' With no track open, the tick acts as if playback just ended. Since Traccia_Num_Play
             ' was reset to 0, this opens the first checked track.
-            Record_Status = "stopped"
+            Modalità = "stopped"
         End If
 
-        Select Case Record_Status
+        Select Case Modalità
             Case "playing"
                 ' A position earlier than the last one stored means a new track has started. The
                 ' reference is reset so the delta counts from the start of that track.
-                If DateDiff(DateInterval.Second, Variabili.Tracce_Tempo_Play_Ultimo, Data) < 0 Then
+                If DateDiff(DateInterval.Second, Variabili.Tracce_Tempo_Play_Ultimo, Tempo_Attuale) < 0 Then
                     Variabili.Tracce_Tempo_Play_Ultimo = "00:00:00"
-                    Num_Sec = DateDiff(DateInterval.Second, Variabili.Tracce_Tempo_Play_Ultimo, Data)
+                    Num_Sec = DateDiff(DateInterval.Second, Variabili.Tracce_Tempo_Play_Ultimo, Tempo_Attuale)
                 Else
-                    Num_Sec = DateDiff(DateInterval.Second, Variabili.Tracce_Tempo_Play_Ultimo, Data)
+                    Num_Sec = DateDiff(DateInterval.Second, Variabili.Tracce_Tempo_Play_Ultimo, Tempo_Attuale)
                 End If
-                Variabili.Tracce_Tempo_Play_Ultimo = Data
+                Variabili.Tracce_Tempo_Play_Ultimo = Tempo_Attuale
                 ' The delta is turned into "H:M:S" text and parsed back as a Date to get a
                 ' TimeSpan. A tick delta of 2 s gives "0:0:2".
                 Num_Parte = CInt(Num_Sec / 3600)
@@ -198,7 +198,7 @@ Partial Public Class Frm_Menu
                                 ' The path is wrapped in quotes so MCI reads a path containing
                                 ' spaces as one argument.
                                 Traccia = Chr(34) & LIST_RiproduzioneLANRODEX.Items.Item(I).SubItems(2).Text & Chr(34)
-                                Info_Traccia(Traccia, Data_Ultimo)
+                                Info_Traccia(Traccia, Durata_Traccia)
                                 ' Column 7 holds a percentage text such as "80%", and its last
                                 ' character is cut off. With a Maximum of 1000, 80% gives an MCI
                                 ' volume of 800.
@@ -274,41 +274,41 @@ Partial Public Class Frm_Menu
     ''' items and does not disable Timer_Rec; Tracce_REC does that at the end of the list.
     ''' </summary>
     Private Sub Timer_Rec_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer_Rec.Tick
-        Dim Data As Date
-        Dim Data_Ultimo As Date
+        Dim Tempo_Attuale As Date
+        Dim Durata_Traccia As Date
         Dim Data_Tempo As Date
         Dim TS As TimeSpan
-        Dim Record_Status As String = Space(128)
+        Dim Modalità As String = Space(128)
         Dim Num_Traccia As Integer
         Dim Num_Sec As Long
         Dim Num_Parte As Integer
         Dim Tempo_Traccia As String
         Dim Volume_Traccia As String
-        Dim Desc_File As String = Space(128)
+        Dim Volume As String = Space(128)
         Tempo_Traccia = ""
         Dim I, Num_Traccia_REC As Integer
         I = 0
         Num_Traccia_REC = 0
 
         If Variabili.Traccia_Selezionata Then
-            Info_Traccia(Data, Data_Ultimo, Record_Status, Desc_File)
-            If Record_Status = "stopped" Then
+            Info_Traccia(Tempo_Attuale, Durata_Traccia, Modalità, Volume)
+            If Modalità = "stopped" Then
                 mciSendString("close FileAudio", "", 0, 0)
             End If
         Else
-            Record_Status = "stopped"
+            Modalità = "stopped"
         End If
 
-        Select Case Record_Status
+        Select Case Modalità
             Case "playing"
                 Timer_StatoLANRODEX.Enabled = True
-                If DateDiff(DateInterval.Second, Variabili.Tracce_Tempo_Play_Ultimo, Data) < 0 Then
+                If DateDiff(DateInterval.Second, Variabili.Tracce_Tempo_Play_Ultimo, Tempo_Attuale) < 0 Then
                     Variabili.Tracce_Tempo_Play_Ultimo = "00:00:00"
-                    Num_Sec = DateDiff(DateInterval.Second, Variabili.Tracce_Tempo_Play_Ultimo, Data)
+                    Num_Sec = DateDiff(DateInterval.Second, Variabili.Tracce_Tempo_Play_Ultimo, Tempo_Attuale)
                 Else
-                    Num_Sec = DateDiff(DateInterval.Second, Variabili.Tracce_Tempo_Play_Ultimo, Data)
+                    Num_Sec = DateDiff(DateInterval.Second, Variabili.Tracce_Tempo_Play_Ultimo, Tempo_Attuale)
                 End If
-                Variabili.Tracce_Tempo_Play_Ultimo = Data
+                Variabili.Tracce_Tempo_Play_Ultimo = Tempo_Attuale
                 Num_Parte = CInt(Num_Sec / 3600)
                 Tempo_Traccia = Num_Parte & ":"
                 Num_Sec = Num_Sec - (Num_Parte * 3600)
@@ -353,7 +353,7 @@ Partial Public Class Frm_Menu
                                 If System.IO.File.Exists(LIST_RiproduzioneLANRODEX.Items.Item(I).SubItems(2).Text) Then
                                     Num_Traccia = LIST_RiproduzioneLANRODEX.Items.Item(I).SubItems(0).Text
                                     Traccia = Chr(34) & LIST_RiproduzioneLANRODEX.Items.Item(I).SubItems(2).Text & Chr(34)
-                                    Info_Traccia(Traccia, Data_Ultimo)
+                                    Info_Traccia(Traccia, Durata_Traccia)
                                     Volume_Traccia = Me.Scroll_Volume.Maximum / 100 * CDbl(Mid(LIST_RiproduzioneLANRODEX.Items.Item(I).SubItems(7).Text, 1, LIST_RiproduzioneLANRODEX.Items.Item(I).SubItems(7).Text.Length - 1))
                                     mciSendString("open " & Traccia & " alias FileAudio", "", 0, 0)
                                     mciSendString("setaudio FileAudio volume to " & Volume_Traccia, "", 0, 0)
@@ -377,10 +377,10 @@ Partial Public Class Frm_Menu
     ''' shows the range and sends the start location to the chip over the serial port.
     ''' </summary>
     Private Sub Tracce_REC()
-        Dim I, Num_Traccia, Tempo_Traccia, Num_Loc_DA, Num_Loc_A, Num_Traccia_REC As Integer
-        Dim Chiave As String
-        Dim Data As Date
-        Dim IsocronaConTempo As Boolean
+        Dim I, Num_Traccia, Num_Loc_Traccia, Num_Loc_DA, Num_Loc_A, Num_Traccia_REC As Integer
+        Dim Traccia_Audio As String
+        Dim Durata As Date
+        Dim Automatico As Boolean
         Num_Traccia_REC = 0
         I = 0
         For I = 0 To LIST_RiproduzioneLANRODEX.Items.Count - 1
@@ -393,12 +393,12 @@ Partial Public Class Frm_Menu
                     ' the stop block below.
                     If Not Variabili.LANRODEX_Funzione = "<" And Not Variabili.LANRODEX_Funzione = ">" Then
                         Num_Traccia = LIST_RiproduzioneLANRODEX.Items.Item(I).SubItems(0).Text
-                        Chiave = Chr(34) & LIST_RiproduzioneLANRODEX.Items.Item(I).SubItems(2).Text & Chr(34)
-                        Info_Traccia(Chiave, Data)
+                        Traccia_Audio = Chr(34) & LIST_RiproduzioneLANRODEX.Items.Item(I).SubItems(2).Text & Chr(34)
+                        Info_Traccia(Traccia_Audio, Durata)
                         ' Column 4 is read as a Boolean. True derives the range from the track's
                         ' duration, while False takes columns 5 and 6 as stored.
-                        IsocronaConTempo = LIST_RiproduzioneLANRODEX.Items.Item(I).SubItems(4).Text
-                        If IsocronaConTempo Then
+                        Automatico = LIST_RiproduzioneLANRODEX.Items.Item(I).SubItems(4).Text
+                        If Automatico Then
                             ' A zero start means no range has been assigned in this run. Setting A
                             ' to 15 makes the first track start at 16. For example, if Calcola_Loc
                             ' returns 10, the first range is 16..26 and the next track starts at
@@ -407,9 +407,9 @@ Partial Public Class Frm_Menu
                                 Variabili.LANRODEX_REC_DA = 16
                                 Variabili.LANRODEX_REC_A = Variabili.LANRODEX_REC_DA - 1
                             End If
-                            Tempo_Traccia = Calcola_Loc(Data)
+                            Num_Loc_Traccia = Calcola_Loc(Durata)
                             Variabili.LANRODEX_REC_DA = Variabili.LANRODEX_REC_A + 1
-                            Variabili.LANRODEX_REC_A = Variabili.LANRODEX_REC_DA + Tempo_Traccia
+                            Variabili.LANRODEX_REC_A = Variabili.LANRODEX_REC_DA + Num_Loc_Traccia
                             ' Saved under the section "Track_<number>" so the assigned range
                             ' outlasts the session. Columns 5 and 6 are updated to match, and the
                             ' non-automatic branch reads them back.
@@ -420,9 +420,9 @@ Partial Public Class Frm_Menu
                         Else
                             Num_Loc_DA = LIST_RiproduzioneLANRODEX.Items.Item(I).SubItems(5).Text
                             Num_Loc_A = LIST_RiproduzioneLANRODEX.Items.Item(I).SubItems(6).Text
-                            Tempo_Traccia = Num_Loc_A - Num_Loc_DA
+                            Num_Loc_Traccia = Num_Loc_A - Num_Loc_DA
                             Variabili.LANRODEX_REC_DA = Num_Loc_DA
-                            Variabili.LANRODEX_REC_A = Variabili.LANRODEX_REC_DA + Tempo_Traccia
+                            Variabili.LANRODEX_REC_A = Variabili.LANRODEX_REC_DA + Num_Loc_Traccia
                         End If
                         TXT_DA.Text = Variabili.LANRODEX_REC_DA
                         TXT_A.Text = Variabili.LANRODEX_REC_A

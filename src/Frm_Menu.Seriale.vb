@@ -14,7 +14,7 @@ Partial Public Class Frm_Menu
         rx_seriale = dato
         TXT_LOG.AppendText(dato + Chr(10) + Chr(13)) 'Muove il cursore alla fine del testo da inserire
         'Controllo Dato Seriale Ricevuto
-        Dim Buffer_Loc As String
+        Dim Codice_Modello As String
         Dim Buffer As String
         ' A status line is "Status---> " (11 characters) followed by the text. At least one more
         ' character is required, and Mid$ from 12 takes the rest.
@@ -100,8 +100,8 @@ Partial Public Class Frm_Menu
                     ' The reply counts only when characters 6 to 8 are "000". The model code is
                     ' then the first five characters.
                     If Mid$(rx_seriale, 6, 3) = "000" Then 'XXXXX000YYYY
-                        Buffer_Loc = Mid$(rx_seriale, 1, 5)
-                        Select Case Buffer_Loc
+                        Codice_Modello = Mid$(rx_seriale, 1, 5)
+                        Select Case Codice_Modello
                             '*************************************
                             'LANRODEX X 11100 120sec 1480 LOC
                             Case "11100"
@@ -478,8 +478,8 @@ Fine:
     End Sub
 
     Private Sub BT_LANRODEX_PLAY_DA_A_Click(sender As System.Object, e As System.EventArgs) Handles BT_LANRODEX_PLAY_DA_A.Click
-        ' OK_Play is set only when a field is empty or not numeric, and then it shows the warning.
-        Dim OK_Play As Boolean = False
+        ' Set only when a field is empty or not numeric, and then the warning shows.
+        Dim Valori_Errati As Boolean = False
         If TXT_DA.Text.Length > 0 And TXT_A.Text.Length > 0 Then
             If IsNumeric(TXT_DA.Text) And IsNumeric(TXT_A.Text) Then
                 ' Only the start address goes now. The end address follows in the ">y" branch once
@@ -487,12 +487,12 @@ Fine:
                 ' against the chip size.
                 Invio_Seriale(">" & TXT_DA.Text, ">y")
             Else
-                OK_Play = True
+                Valori_Errati = True
             End If
         Else
-            OK_Play = True
+            Valori_Errati = True
         End If
-        If OK_Play Then
+        If Valori_Errati Then
             MsgBox(FRM_MENU_MSGBOX_PLAYDAA_DESC1, MsgBoxStyle.Information, FRM_MENU_MSGBOX_PLAYDAA_DESC2)
         End If
     End Sub

@@ -206,8 +206,8 @@ Fine:
 #Region "Form FR_MENU : Strumenti"
     Private Sub MENU_Strumenti_Impostazioni_Click(ByVal sender As System.Object, _
                                                        ByVal e As System.EventArgs) Handles MENU_Strumenti_Impostazioni.Click
-        Dim X As New Frm_Impostazioni
-        X.ShowDialog()
+        Dim Impostazioni As New Frm_Impostazioni
+        Impostazioni.ShowDialog()
         ' The language file is read again before the labels are refreshed from it.
         Leggi_File_Lingua()
         Aggiorna_Form_Etichette()
@@ -320,7 +320,7 @@ Fine:
         mciSendString("stop FileAudio", "", 0, 0)
     End Sub
 
-    Private Sub Scroll_Volume_Scroll_1(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles Scroll_Volume.Scroll
+    Private Sub Scroll_Volume_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles Scroll_Volume.Scroll
         Dim Volume As Integer
         Dim Risultato As String = ""
 
