@@ -129,18 +129,17 @@ Partial Public Class Frm_Menu
         CMB_TipoLANRODEX.SelectedIndex = LANRODEX_TIPO
 
         'Aggiorno lo Scroll del Volume
-        Dim Val As Integer = Scroll_Volume.Maximum
-        Scroll_Volume.Value = Val
+        Scroll_Volume.Value = Scroll_Volume.Maximum
         ' The bar is inverted: the shown percentage is the distance from Maximum, so setting Value
         ' to Maximum shows 0%. With Maximum 100 and Value 100, (100 - 100) / 1 gives 0%; Value 25
         ' would give 75%. The division is Double, so a Maximum of 0 yields NaN rather than an
         ' exception.
-        LBL_Volume.Text = CDbl(Scroll_Volume.Maximum - Val) / (Scroll_Volume.Maximum / 100) & "%"
+        LBL_Volume.Text = (Scroll_Volume.Maximum - Scroll_Volume.Value) / (Scroll_Volume.Maximum / 100) & "%"
 
         CMB_Messaggi_Numero.Items.Clear()
 
         For Conta As Integer = 1 To 120
-            CMB_Messaggi_Numero.Items.Add(CInt(Conta)) 'numeri da 1 a 120
+            CMB_Messaggi_Numero.Items.Add(Conta) 'numeri da 1 a 120
         Next Conta
 
         ' Index 0 is message 1, so an index is always the message number minus 1.
@@ -148,9 +147,9 @@ Partial Public Class Frm_Menu
         CHK_Messaggi_Automatico.Checked = True
         ' CInt rounds half to even. With Maximum 15, 15 / 2 = 7.5 becomes 8; with Maximum 13, 6.5
         ' becomes 6.
-        SCROLL_Messaggi_Volume.Value = CInt(CDbl(SCROLL_Messaggi_Volume.Maximum) / 2)
+        SCROLL_Messaggi_Volume.Value = CInt(SCROLL_Messaggi_Volume.Maximum / 2)
         ' The percentage is not rounded. With Maximum 15 and Value 8 it shows 53.333...%.
-        LBL_Messaggi_VolumeVAL.Text = CDbl(SCROLL_Messaggi_Volume.Value) / (CDbl(SCROLL_Messaggi_Volume.Maximum) / 100) & "%"
+        LBL_Messaggi_VolumeVAL.Text = SCROLL_Messaggi_Volume.Value / (SCROLL_Messaggi_Volume.Maximum / 100) & "%"
 
         'Leggo la posizione della cartella delle tracce e carico la lista delle tracce
         Variabili.PERCORSO_TRACCE = Percorso_Tracce_INI()

@@ -2,12 +2,6 @@ Imports System.Drawing.Color
 
 Partial Public Class Frm_Menu
 
-
-#Region "COMPONENTI"
-
-#End Region
-
-
     Private Function Calcola_Loc(ByVal Traccia_Tempo_Totale As Date) As Integer
         Dim Frequenza As Double
         Dim Loc As Integer
@@ -41,9 +35,7 @@ Partial Public Class Frm_Menu
         Dim ROsc As Long = CLng(CDbl(Mid(CMB_Tipo_ROSC.Text, 1, CMB_Tipo_ROSC.Text.Length - 4)) / 1000)
         Frequenza = 640 / ROsc
         Periodo = 1 / Frequenza
-        Dim Secondi_Loc As Double
         Dim Secondi_Totali As Double = Variabili.LANRODEX_Num_LOC * Periodo
-        Secondi_Loc = Secondi_Totali / Variabili.LANRODEX_Num_LOC
         Secondi_Max = CInt(Secondi_Totali)
         Return Variabili.LANRODEX_Num_LOC
     End Function
@@ -90,8 +82,8 @@ Partial Public Class Frm_Menu
         Dim Valore As Integer = e.NewValue
         ' The label shows the value as a percentage of Maximum. MCI receives the raw value, and
         ' its error code is ignored.
-        LBL_Messaggi_VolumeVAL.Text = CStr(Valore / (SCROLL_Messaggi_Volume.Maximum / 100)) & "%"
-        mciSendString("setaudio FileAudio volume to " & CStr(Valore), "", 0, 0)
+        LBL_Messaggi_VolumeVAL.Text = Valore / (SCROLL_Messaggi_Volume.Maximum / 100) & "%"
+        mciSendString("setaudio FileAudio volume to " & Valore, "", 0, 0)
     End Sub
 
     Private Sub CHK_Messaggi_Automatico_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CHK_Messaggi_Automatico.CheckStateChanged

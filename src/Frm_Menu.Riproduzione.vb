@@ -3,19 +3,16 @@ Imports System.IO
 Partial Public Class Frm_Menu
 
     Private Sub Riproduci_Tracce_Lista()
-        Dim Numero_Traccia As Integer = 0
-        Dim Num_Locazioni_Totali As Integer = 0
         ' The button caption doubles as the state. The play caption starts the list, and the pause
         ' caption pauses the open track.
         Select Case BT_RiproduzioneLANRODEX_Riproduci.Text
             Case Lingua_Sistema.FRM_MENU_BT_RIPRODUZIONEISD_RIPRODUCI
                 ' Starting is ignored while a track is already open.
                 If Variabili.Traccia_Selezionata = False Then
-                    Dim Volume_Traccia As Integer = Me.Scroll_Volume.Maximum
-                    Me.Scroll_Volume.Value = Volume_Traccia
+                    Me.Scroll_Volume.Value = Me.Scroll_Volume.Maximum
                     ' A Value equal to Maximum reads as 0%, because the label shows (Maximum -
                     ' Value) / (Maximum / 100).
-                    Me.LBL_Volume.Text = ((Me.Scroll_Volume.Maximum - Volume_Traccia) / (Me.Scroll_Volume.Maximum / 100)) & "%"
+                    Me.LBL_Volume.Text = ((Me.Scroll_Volume.Maximum - Me.Scroll_Volume.Value) / (Me.Scroll_Volume.Maximum / 100)) & "%"
                     BT_Messaggi_Play.Enabled = False
                     BT_Messaggi_Stop.Enabled = False
                     BT_Messaggi_Sfoglia.Enabled = False
@@ -53,7 +50,6 @@ Partial Public Class Frm_Menu
         End Select
     End Sub
     Private Sub REC_Tracce_Lista()
-        Dim Numero_Traccia As Integer = 0
         Dim Num_Locazioni_Totali As Integer = 0
         Select Case BT_RiproduzioneLANRODEX_Riproduci.Text
             Case Lingua_Sistema.FRM_MENU_BT_RIPRODUZIONEISD_RIPRODUCI
@@ -73,9 +69,8 @@ Partial Public Class Frm_Menu
                         MsgBox(Lingua_Sistema.LANRODEX_STATO_REC_DESC1, MsgBoxStyle.Information, "Errore...")
                         Exit Sub
                     End If
-                    Dim Volume_Traccia As Integer = Me.Scroll_Volume.Maximum
-                    Me.Scroll_Volume.Value = Volume_Traccia
-                    Me.LBL_Volume.Text = ((Me.Scroll_Volume.Maximum - Volume_Traccia) / (Me.Scroll_Volume.Maximum / 100)) & "%"
+                    Me.Scroll_Volume.Value = Me.Scroll_Volume.Maximum
+                    Me.LBL_Volume.Text = ((Me.Scroll_Volume.Maximum - Me.Scroll_Volume.Value) / (Me.Scroll_Volume.Maximum / 100)) & "%"
                     BT_Messaggi_Play.Enabled = False
                     BT_Messaggi_Stop.Enabled = False
                     BT_Messaggi_Sfoglia.Enabled = False
@@ -127,7 +122,7 @@ Partial Public Class Frm_Menu
         Dim Volume_Traccia As String
         Dim Volume As String = Space(128)
         Tempo_Traccia = ""
-        Dim I, Num_Traccia As Integer
+        Dim I As Integer
         I = 0
         If Variabili.Traccia_Selezionata Then
             Info_Traccia(Tempo_Attuale, Durata_Traccia, Modalità, Volume)
@@ -194,10 +189,9 @@ Partial Public Class Frm_Menu
                             ' item.
                             Variabili.Traccia_Num_Play = I + 1
                             If System.IO.File.Exists(LIST_RiproduzioneLANRODEX.Items.Item(I).SubItems(2).Text) Then
-                                Num_Traccia = LIST_RiproduzioneLANRODEX.Items.Item(I).SubItems(0).Text
                                 ' The path is wrapped in quotes so MCI reads a path containing
                                 ' spaces as one argument.
-                                Traccia = Chr(34) & LIST_RiproduzioneLANRODEX.Items.Item(I).SubItems(2).Text & Chr(34)
+                                Traccia = """" & LIST_RiproduzioneLANRODEX.Items.Item(I).SubItems(2).Text & """"
                                 Info_Traccia(Traccia, Durata_Traccia)
                                 ' Column 7 holds a percentage text such as "80%", and its last
                                 ' character is cut off. With a Maximum of 1000, 80% gives an MCI
@@ -250,9 +244,8 @@ Partial Public Class Frm_Menu
                     Variabili.Tracce_Tempo = "00:00:00"
                     Variabili.Traccia_Num_Play = 0
                     StatusBar_Traccia.Text = ""
-                    Volume_Traccia = Me.Scroll_Volume.Maximum
-                    Me.Scroll_Volume.Value = Volume_Traccia
-                    Me.LBL_Volume.Text = ((Me.Scroll_Volume.Maximum - CDbl(Volume_Traccia)) / (Me.Scroll_Volume.Maximum / 100)) & "%"
+                    Me.Scroll_Volume.Value = Me.Scroll_Volume.Maximum
+                    Me.LBL_Volume.Text = ((Me.Scroll_Volume.Maximum - Me.Scroll_Volume.Value) / (Me.Scroll_Volume.Maximum / 100)) & "%"
                     BT_Messaggi_Play.Enabled = False
                     BT_Messaggi_Stop.Enabled = False
                     BT_Messaggi_Sfoglia.Enabled = True
@@ -279,7 +272,6 @@ Partial Public Class Frm_Menu
         Dim Data_Tempo As Date
         Dim TS As TimeSpan
         Dim Modalità As String = Space(128)
-        Dim Num_Traccia As Integer
         Dim Num_Sec As Long
         Dim Num_Parte As Integer
         Dim Tempo_Traccia As String
@@ -351,8 +343,7 @@ Partial Public Class Frm_Menu
                             Num_Traccia_REC = Num_Traccia_REC + 1
                             If Num_Traccia_REC = Variabili.Traccia_Num_Play Then
                                 If System.IO.File.Exists(LIST_RiproduzioneLANRODEX.Items.Item(I).SubItems(2).Text) Then
-                                    Num_Traccia = LIST_RiproduzioneLANRODEX.Items.Item(I).SubItems(0).Text
-                                    Traccia = Chr(34) & LIST_RiproduzioneLANRODEX.Items.Item(I).SubItems(2).Text & Chr(34)
+                                    Traccia = """" & LIST_RiproduzioneLANRODEX.Items.Item(I).SubItems(2).Text & """"
                                     Info_Traccia(Traccia, Durata_Traccia)
                                     Volume_Traccia = Me.Scroll_Volume.Maximum / 100 * CDbl(Mid(LIST_RiproduzioneLANRODEX.Items.Item(I).SubItems(7).Text, 1, LIST_RiproduzioneLANRODEX.Items.Item(I).SubItems(7).Text.Length - 1))
                                     mciSendString("open " & Traccia & " alias FileAudio", "", 0, 0)
@@ -393,7 +384,7 @@ Partial Public Class Frm_Menu
                     ' the stop block below.
                     If Not Variabili.LANRODEX_Funzione = "<" And Not Variabili.LANRODEX_Funzione = ">" Then
                         Num_Traccia = LIST_RiproduzioneLANRODEX.Items.Item(I).SubItems(0).Text
-                        Traccia_Audio = Chr(34) & LIST_RiproduzioneLANRODEX.Items.Item(I).SubItems(2).Text & Chr(34)
+                        Traccia_Audio = """" & LIST_RiproduzioneLANRODEX.Items.Item(I).SubItems(2).Text & """"
                         Info_Traccia(Traccia_Audio, Durata)
                         ' Column 4 is read as a Boolean. True derives the range from the track's
                         ' duration, while False takes columns 5 and 6 as stored.

@@ -12,7 +12,7 @@ Partial Public Class Frm_Menu
     Private Sub Controlla_Dato_Seriale(ByVal dato As String)
         On Error Resume Next
         rx_seriale = dato
-        TXT_LOG.AppendText(dato + Chr(10) + Chr(13)) 'Muove il cursore alla fine del testo da inserire
+        TXT_LOG.AppendText(dato + vbLf + vbCr) 'Muove il cursore alla fine del testo da inserire
         'Controllo Dato Seriale Ricevuto
         Dim Codice_Modello As String
         Dim Buffer As String
@@ -72,8 +72,6 @@ Partial Public Class Frm_Menu
             Case "E" 'Elimina 
                 StatusBar_LANRODEX.Text = LANRODEX_STATO_ELIMINA
                 If rx_seriale.Length > 22 Then
-                    Buffer = Mid$(rx_seriale, 22)
-                    Buffer = Buffer.Trim
                     ' This is a prefix match over exactly 22 characters, and the line must be
                     ' longer than that. So one character after "RDY 1" is needed, and longer
                     ' replies such as "OK PU RDY 1001" also pass.
@@ -87,8 +85,6 @@ Partial Public Class Frm_Menu
             ' to wait for the record acknowledgment.
             Case "e" 'Elimina conferma
                 If rx_seriale.Length > 22 Then
-                    Buffer = Mid$(rx_seriale, 1)
-                    Buffer = Buffer.Trim
                     If Mid$(rx_seriale, 1, 22) = "Status---> OK PU RDY 1" Then 'Status acquisizione Loc LANRODEX17240
                         Timer_StatoLANRODEX.Enabled = False
                         Invio_Seriale("r", "r")
@@ -304,8 +300,6 @@ Partial Public Class Frm_Menu
                 If rx_seriale.Length < 12 Then
                     Exit Sub
                 End If
-                Buffer = Mid$(rx_seriale, 12)
-                Buffer = Buffer.Trim
                 ' Each initialisation reply resends "W" while TENTATIVI is above zero. With
                 ' TENTATIVI at 2, the board gets the first "W" plus two repeats. The third reply
                 ' enables the buttons and sets the counter back to 2 for the next reset.
@@ -332,8 +326,6 @@ Partial Public Class Frm_Menu
             Case "Z" 'Elimina conferma
                 StatusBar_LANRODEX.Text = LANRODEX_STATO_ELIMINA
                 If rx_seriale.Length > 22 Then
-                    Buffer = Mid$(rx_seriale, 1)
-                    Buffer = Buffer.Trim
                     If Mid$(rx_seriale, 1, 22) = "Status---> OK PU RDY 1" Then 'Status acquisizione Loc LANRODEX17240
                         ' Invio_Seriale below sends with a function and turns polling off again,
                         ' so polling stays off until the reset sequence ends.
@@ -344,7 +336,6 @@ Partial Public Class Frm_Menu
                 End If
             Case ">" 'avvio PlayDAA
                 If rx_seriale.Length > 11 Then
-                    Buffer = Mid$(rx_seriale, 1)
                     If Mid$(rx_seriale, 1, 10) = "startAddr:" Then
                         StatusBar_LANRODEX.Text = LANRODEX_STATO_REC
                         LANRODEX_Funzione = ""
@@ -365,7 +356,6 @@ Partial Public Class Frm_Menu
                 End If
             Case "<" 'fine PlayDAA
                 If rx_seriale.Length > 9 Then
-                    Buffer = Mid$(rx_seriale, 1)
                     If Mid$(rx_seriale, 1, 8) = "endAddr:" Then
                         Timer_StatoLANRODEX.Enabled = False
                         Invio_Seriale("e", "e")
@@ -375,7 +365,6 @@ Partial Public Class Frm_Menu
             ' "y". The "y" branch handles the end of play.
             Case ">y" 'avvio PlayDAA
                 If rx_seriale.Length > 11 Then
-                    Buffer = Mid$(rx_seriale, 1)
                     If Mid$(rx_seriale, 1, 10) = "startAddr:" Then
                         StatusBar_LANRODEX.Text = LANRODEX_STATO_PLAY
                         BT_LANRODEX_PLAY.Enabled = False
@@ -396,7 +385,6 @@ Partial Public Class Frm_Menu
                 End If
             Case "<y" 'fine PlayDAA
                 If rx_seriale.Length > 9 Then
-                    Buffer = Mid$(rx_seriale, 1)
                     If Mid$(rx_seriale, 1, 8) = "endAddr:" Then
                         Timer_StatoLANRODEX.Enabled = False
                         Invio_Seriale("y", "y")
@@ -444,7 +432,6 @@ Fine:
         Dim LOC_REC As Integer = 0
         LOC_REC = Calcola_Loc_Totali()
         If LOC_REC > LANRODEX_Num_LOC Then
-            LOC_REC = 0
             MsgBox(LANRODEX_STATO_REC_DESC1, MsgBoxStyle.Information, "Errore...")
         Else
             ' Restarts from track 0 at address 0 with no recording in progress before Tracce_REC
@@ -507,7 +494,6 @@ Fine:
     End Sub
 
     Private Sub MENU_File_Salva_Click(sender As System.Object, e As System.EventArgs) Handles MENU_File_Salva.Click
-        Dim FileName As String
         SaveFile.RestoreDirectory = True
         SaveFile.AddExtension = True
         SaveFile.FileName = ""
@@ -515,19 +501,16 @@ Fine:
         SaveFile.Filter = FRM_ABOUT_FILTRO & " (*.ini)|*.ini"
         SaveFile.FilterIndex = 1
         If SaveFile.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            FileName = SaveFile.FileName
             ' Saves by copying the working track file PERCORSO_TRACCE to the chosen path.
-            FileCopy(PERCORSO_TRACCE, FileName)
+            FileCopy(PERCORSO_TRACCE, SaveFile.FileName)
         End If
     End Sub
 
     Private Sub MENU_File_Nuovo_Click(sender As System.Object, e As System.EventArgs) Handles MENU_File_Nuovo.Click
-        Dim FileName As String
         If MsgBox(FRM_MENU_FILE_NUOVO_TESTO_CONFERMA, MsgBoxStyle.YesNo + MsgBoxStyle.Question, FRM_MENU_FILE_NUOVO_TESTO_NUOVO) = MsgBoxResult.Yes Then
-            FileName = PERCORSO_TRACCE
             ' IO.File.Delete does not throw when the file is already absent. The list is then
             ' rebuilt from PERCORSO_TRACCE.
-            IO.File.Delete(FileName)
+            IO.File.Delete(PERCORSO_TRACCE)
             Call Carica_Lista_Tracce()
         End If
     End Sub
@@ -537,7 +520,6 @@ Fine:
     End Sub
 
     Private Sub MENU_File_Apri_Click(sender As System.Object, e As System.EventArgs) Handles MENU_File_Apri.Click
-        Dim FileName As String
         OpenFileDialog1.RestoreDirectory = True
         OpenFileDialog1.AddExtension = True
         OpenFileDialog1.FileName = ""
@@ -545,10 +527,9 @@ Fine:
         OpenFileDialog1.Filter = FRM_ABOUT_FILTRO & " (*.ini)|*.ini"
         OpenFileDialog1.FilterIndex = 1
         If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            FileName = OpenFileDialog1.FileName
             ' The chosen file replaces the working track file before the list is reloaded, so the
             ' list always reads from PERCORSO_TRACCE.
-            FileCopy(FileName, PERCORSO_TRACCE)
+            FileCopy(OpenFileDialog1.FileName, PERCORSO_TRACCE)
             Call Carica_Lista_Tracce()
         End If
     End Sub

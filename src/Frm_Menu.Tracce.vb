@@ -91,8 +91,6 @@ Partial Public Class Frm_Menu
         ' mciSendString fills a fixed buffer; 128 matches the size passed in Info_Traccia.
         Dim Modalità As String = Space(128)
 
-        Dim Modalità_Precedente As String
-        Dim Modalità_Attuale As String
         Dim Volume As String = Space(128)
 
         If Traccia_Selezionata = True Then
@@ -225,14 +223,8 @@ Fine:
     Private Sub BT_Messaggi_Sfoglia_Click(ByVal sender As Object, _
                                           ByVal e As System.EventArgs) Handles BT_Messaggi_Sfoglia.Click
 
-        Dim x As Integer = 0
         Dim Tempo As DateTime
-        Dim Informazioni_Traccia As String
-        Dim Traccia_Descrizione As String = ""
-        Dim Traccia_Percorso As String = ""
-        Dim Traccia_Durata As String = ""
 
-        Informazioni_Traccia = ""
         OpenFileDialog1.RestoreDirectory = True
         OpenFileDialog1.AddExtension = True
         OpenFileDialog1.FileName = ""
@@ -278,8 +270,6 @@ Fine:
 
     Private Sub BT_Messaggi_Play_Click(ByVal sender As System.Object, _
                                ByVal e As System.EventArgs) Handles BT_Messaggi_Play.Click
-        Dim Informazioni_Traccia As String
-        Dim Volume_Traccia As String
 
         Select Case BT_Messaggi_Play.Text
             Case FRM_MENU_BT_MESSAGGI_PLAY
@@ -322,12 +312,11 @@ Fine:
 
     Private Sub Scroll_Volume_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles Scroll_Volume.Scroll
         Dim Volume As Integer
-        Dim Risultato As String = ""
 
         ' The bar is inverted, so value 0 is full volume. With Maximum 1000 and NewValue 250 the
         ' volume is 750, shown as 75%.
         Volume = (Scroll_Volume.Maximum - e.NewValue)
-        mciSendString("setaudio FileAudio volume to " & Volume, Risultato, 0, 0)
+        mciSendString("setaudio FileAudio volume to " & Volume, "", 0, 0)
 
         Me.LBL_Volume.Text = ((Volume / (Scroll_Volume.Maximum / 100))) & "%"
     End Sub
@@ -536,7 +525,6 @@ Fine:
                                                  ByVal e As System.EventArgs) Handles BT_RiproduzioneLANRODEX_Elimina.Click
         Dim n As Integer
         Dim Traccia As String = ""
-        Dim x As Integer = 0
 
         If MsgBox(FRM_MENU_BT_RIPRODUZIONEISD_ELIMINA_DESC1, vbQuestion + vbYesNo, FRM_MENU_BT_RIPRODUZIONEISD_ELIMINA_DESC2) = vbYes Then
             For n = 0 To LIST_RiproduzioneLANRODEX.Items.Count - 1
@@ -559,8 +547,6 @@ Fine:
     Private Sub BT_RiproduzioneLANRODEX_Stop_Click(ByVal sender As System.Object, _
                                               ByVal e As System.EventArgs) Handles BT_RiproduzioneLANRODEX_Stop.Click
 
-        Dim LimiteMax As Integer
-
         ' The player is stopped only if a track is loaded.
         If Traccia_Selezionata = True Then
             Traccia_Stop()
@@ -569,11 +555,10 @@ Fine:
         ' Stop Traccia Player
         BT_Messaggi_Play.Enabled = False
         BT_Messaggi_Stop.Enabled = False
-        LimiteMax = Scroll_Volume.Maximum
         ' On this inverted bar, Maximum means volume 0, so the label shows 0%.
-        Scroll_Volume.Value = LimiteMax
+        Scroll_Volume.Value = Scroll_Volume.Maximum
 
-        LBL_Volume.Text = ((Scroll_Volume.Maximum - LimiteMax) / (Scroll_Volume.Maximum / 100)) & "%"
+        LBL_Volume.Text = ((Scroll_Volume.Maximum - Scroll_Volume.Value) / (Scroll_Volume.Maximum / 100)) & "%"
 
         ' Riabilitazione Form
         BT_RiproduzioneLANRODEX_Riproduci.Text = FRM_MENU_BT_RIPRODUZIONEISD_RIPRODUCI
